@@ -26,7 +26,7 @@ Public Class Koeff
         Dim data() As Byte = {CByte("00"), CByte("00"), CByte("00"), CByte("00")}
         Dim Proba As Single = 0
         Dim data2 As Byte() = MainForm.Write_Read(Message, MainForm.comPortDens)
-        If data2.Length > 20 Then
+        If data2.Length > 22 Then
             ' Five values, four bytes each from offset 3, fill rows 0 to 4 (K0 to K19).
             For I = 0 To 4
                 data(0) = data2(3 + 4 * I)
@@ -40,7 +40,7 @@ Public Class Koeff
             Next
         End If
         data2 = MainForm.Write_Read(Message1, MainForm.comPortDens)
-        If data2.Length > 10 Then
+        If data2.Length > 14 Then
             ' Three values fill rows 5 to 7 (V0 to V2); a too-short reply leaves its rows empty.
             For I = 0 To 2
                 data(0) = data2(3 + 4 * I)

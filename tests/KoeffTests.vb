@@ -12,12 +12,12 @@ Public Class KoeffTests
         Return Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
     End Function
 
-    ' заглушка на одном конце линии с заданными регистрами, порт программы - на другом
-    Private Function OpenKoeff(ByVal address As Byte, ByVal registers As String) As Плотномер804.Koeff
+    ' устройство на одном конце линии ({0} в его аргументах), порт программы - на другом
+    Private Function OpenKoeff(ByVal address As Byte, ByVal file As String, ByVal args As String) As Плотномер804.Koeff
         Do Until IO.File.Exists(Pty & "b")
             Threading.Thread.Sleep(50)
         Loop
-        Device = Start("mono", "Device804.exe " & Pty & "b " & registers)
+        Device = Start(file, String.Format(args, Pty & "b"))
         Device.StandardOutput.ReadLine()
         Forms.MainForm.Plotnost(0) = address
         Forms.MainForm.comPortDens.PortName = Pty & "a"
@@ -31,7 +31,7 @@ Public Class KoeffTests
     Sub ShowsTheEightCoefficientsAndCloses()
         Dim values() As Single = {1.5, -2.25, 3.125, -0.5, 1000.75, 0.25, -7, 12.5}
         Dim registers() As Integer = {127, 129, 131, 133, 135, 423, 425, 427}
-        Dim k = OpenKoeff(1, String.Join(" ", registers.Select(Function(r, i) r & "=" & values(i).ToString(CultureInfo.InvariantCulture))))
+        Dim k = OpenKoeff(1, "mono", "Device804.exe {0} " & String.Join(" ", registers.Select(Function(r, i) r & "=" & values(i).ToString(CultureInfo.InvariantCulture))))
         For i = 0 To 7
             Assert.Equal(values(i), CSng(k.DataGridView1.Rows(i).Cells(1).Value))
         Next
@@ -39,9 +39,12 @@ Public Class KoeffTests
         Assert.True(k.IsDisposed)
     End Sub
 
-    <Fact>
-    Sub NoAnswerLeavesValuesEmpty()
-        Dim k = OpenKoeff(2, "127=1.5 423=2.5")
+    ' нет ответа или ответы короче кадра (22 и 14 байт)
+    <Theory>
+    <InlineData(2, "mono", "Device804.exe {0} 127=1.5 423=2.5")>
+    <InlineData(1, "sh", "-c ""exec 3<>{0}; echo; head -c8 <&3; head -c22 /dev/zero >&3; head -c8 <&3; head -c14 /dev/zero >&3; exec sleep 99""")>
+    Sub NoOrShortAnswerLeavesValuesEmpty(ByVal address As Integer, ByVal file As String, ByVal args As String)
+        Dim k = OpenKoeff(address, file, args)
         For i = 0 To 7
             Assert.Null(k.DataGridView1.Rows(i).Cells(1).Value)
         Next
