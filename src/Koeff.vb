@@ -16,14 +16,14 @@ Public Class Koeff
         DataGridView1.Rows(6).Cells(0).Value = "V1"
         DataGridView1.Rows(7).Cells(0).Value = "V2"
         ' чтение коэффициентов
-        Dim Message() As Byte = {CByte("01"), CByte("03"), CByte("00"), CByte("127"), CByte("00"), CByte("10")}
-        Dim Message1() As Byte = {CByte("01"), CByte("03"), CByte("01"), CByte("167"), CByte("00"), CByte("6")}
+        Dim Message() As Byte = {1, 3, 0, 127, 0, 10}
+        Dim Message1() As Byte = {1, 3, 1, 167, 0, 6}
         ' The first byte is overwritten with the address from the main form, so the literal in the
         ' array is never sent.
         Message(0) = MainForm.Plotnost(0)
         Message1(0) = MainForm.Plotnost(0)
         ' отображение в таблицу
-        Dim data() As Byte = {CByte("00"), CByte("00"), CByte("00"), CByte("00")}
+        Dim data() As Byte = {0, 0, 0, 0}
         Dim Proba As Single = 0
         Dim data2 As Byte() = MainForm.Write_Read(Message, MainForm.comPortDens)
         If data2.Length > 22 Then

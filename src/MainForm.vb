@@ -1,7 +1,7 @@
 Public Class MainForm
 
     ' адрес плотномера в сети Modbus
-    Public Plotnost() As Byte = {CByte("01")}
+    Public Plotnost() As Byte = {1}
 
     ' открытие порта плотномера: имя порта - первый аргумент командной строки
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
