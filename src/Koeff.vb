@@ -24,7 +24,6 @@ Public Class Koeff
         Message1(0) = MainForm.Plotnost(0)
         ' отображение в таблицу
         Dim data() As Byte = {0, 0, 0, 0}
-        Dim Proba As Single = 0
         Dim data2 As Byte() = MainForm.Write_Read(Message, MainForm.comPortDens)
         If data2.Length > 22 Then
             ' Five values, four bytes each from offset 3, fill rows 0 to 4 (K0 to K19).
@@ -35,8 +34,7 @@ Public Class Koeff
                 data(3) = data2(6 + 4 * I)
                 ' The bytes are used in received order, so ToSingle reads them in machine byte
                 ' order with no swap.
-                Proba = BitConverter.ToSingle(data, 0)
-                DataGridView1.Rows(I).Cells(1).Value = Proba
+                DataGridView1.Rows(I).Cells(1).Value = BitConverter.ToSingle(data, 0)
             Next
         End If
         data2 = MainForm.Write_Read(Message1, MainForm.comPortDens)
@@ -47,8 +45,7 @@ Public Class Koeff
                 data(1) = data2(4 + 4 * I)
                 data(2) = data2(5 + 4 * I)
                 data(3) = data2(6 + 4 * I)
-                Proba = BitConverter.ToSingle(data, 0)
-                DataGridView1.Rows(I + 5).Cells(1).Value = Proba
+                DataGridView1.Rows(I + 5).Cells(1).Value = BitConverter.ToSingle(data, 0)
             Next
         End If
     End Sub
